@@ -391,7 +391,7 @@ Public Class GLChrtDetl
         ActiForm()
     End Sub
 
-    Private Sub ctrldesc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrldesc.TextChanged
+    Private Sub ctrldesc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrldesc.SelectedIndexChanged
         ctrlcode.Text = ctrldesc.SelectedValue
         FindNow()
     End Sub
@@ -437,6 +437,7 @@ Public Class GLChrtDetl
 
         With GridFind
             .ReadOnly = True
+            .AllowUserToAddRows = False
 
             .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
             .ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.Single
@@ -541,6 +542,16 @@ Public Class GLChrtDetl
             MsgBox("No Data Exist to Export!")
             Exit Sub
         End If
+        Dim dlgSave As New SaveFileDialog
+        dlgSave.Filter = "CSV (Excel) (*.csv)|*.csv"
+        If dlgSave.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim csvField As Func(Of Object, String) = Function(v) """" & Replace(Convert.ToString(v), """", """""") & """"
+        Using sw As New StreamWriter(dlgSave.FileName)
+            sw.WriteLine(String.Join(",", GridFind.Columns.Cast(Of DataGridViewColumn).Select(Function(c) csvField(c.HeaderText))))
+            For Each row As DataGridViewRow In GridFind.Rows
+                sw.WriteLine(String.Join(",", row.Cells.Cast(Of DataGridViewCell).Select(Function(c) csvField(c.Value))))
+            Next
+        End Using
     End Sub
 
     Private Sub ExitToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem2.Click
