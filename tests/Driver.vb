@@ -29,7 +29,7 @@ Module Driver
         End Using
     End Function
 
-    ' Runs the start with the tags and hands the shown form to each step, one timer tick apart, so that
+    ' Runs the start with the tags and hands the active form to each step, one timer tick apart, so that
     ' the form's own message loop handles the keys a step sends; then closes the form. Each window
     ' that opens over it gets, once active, the next action of Dialogs (by default: OK). True where the form closed
     ' itself after the last step.
@@ -42,7 +42,7 @@ Module Driver
         Dim dialogTimer As New Timer With {.Interval = 50}
         AddHandler stepTimer.Tick, Sub()
                                        Dim frm As GLChrtDetl = Application.OpenForms.OfType(Of GLChrtDetl).FirstOrDefault()
-                                       If frm Is Nothing OrElse Not frm.Visible Then Exit Sub
+                                       If frm Is Nothing OrElse Form.ActiveForm IsNot frm Then Exit Sub
                                        If done = steps.Length OrElse failure IsNot Nothing Then
                                            closedItself = False
                                            frm.Close()
