@@ -29,10 +29,10 @@ Module Driver
         End Using
     End Function
 
-    ' Runs the start with the tags and hands the active form to each step, one timer tick apart, so that
-    ' the form's own message loop handles the keys a step sends; then closes the form. Each window
-    ' that opens over it gets, once active, the next action of Dialogs (by default: OK). True where the form closed
-    ' itself after the last step.
+    ' Runs the start with the tags and hands the active form to each step, one timer tick apart, so
+    ' that the form's own message loop handles the keys a step sends; then closes the form. Each
+    ' window that opens over it gets, once active, the next action of Dialogs (by default: OK).
+    ' True where the form closed itself after the last step.
     Public Function Run(ByVal s_formtag As String, ParamArray steps() As Action(Of GLChrtDetl)) As Boolean
         Dim failure As Exception = Nothing
         Dim closedItself As Boolean = True
