@@ -130,7 +130,7 @@ Public Class GLChrtDetl
             emailid.Text = ""
             Inactive.Checked = False
             spercode.Text = ""
-            sperdesc.Text = ""
+            sperdesc.SelectedIndex = -1
             creddays.Text = 0
             vatno.Text = ""
             If CurRec <= 0 Then Exit Sub

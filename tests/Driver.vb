@@ -118,6 +118,12 @@ Module Driver
         Process.Start("xdotool", "key " & keys).WaitForExit()
     End Sub
 
+    ' A click of the mouse at x, y of the control.
+    Public Sub Click(ByVal control As Control, ByVal x As Integer, ByVal y As Integer)
+        Dim at As Point = control.PointToScreen(New Point(x, y))
+        Process.Start("xdotool", "mousemove --sync " & at.X & " " & at.Y & " click 1").WaitForExit()
+    End Sub
+
     Public Function Items(ByVal combo As ComboBox) As String
         Return String.Join(",", combo.Items.Cast(Of Object).Select(Function(i) combo.GetItemText(i)))
     End Function

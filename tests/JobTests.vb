@@ -83,6 +83,18 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub ASalesPersonPickedFromTheOpenedListIsStoredWithTheAccount()
+        Run(Tags(), Sub(frm)
+                        frm.cmdNew.PerformClick()
+                        frm.acctdesc.Text = "Bilal Traders"
+                        Click(frm.sperdesc, frm.sperdesc.Width - 8, frm.sperdesc.Height \ 2)
+                    End Sub,
+                    Sub(frm) Click(frm.sperdesc, 20, frm.sperdesc.Height + frm.sperdesc.ItemHeight \ 2),
+                    Sub(frm) frm.cmdSav.PerformClick())
+        Assert.Equal("3010001|Main Seller", Sql("select concat_ws('|', spercode, sperdesc) from glaccts where acctdesc='Bilal Traders'"))
+    End Sub
+
+    <Fact>
     Public Sub EditAndSaveUpdateTheAccount()
         Run(Tags(), Sub(frm)
                         frm.ctrldesc.SelectedIndex = 1
