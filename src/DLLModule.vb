@@ -110,6 +110,7 @@ Module DLLModule
     Public Sub InitUser()
         Dim dtl As DataTable
         sUserType = ""
+        sUserSetup = 0
         sDefaultModule = ""
         sActReminder = 0
         sBranCons = 0

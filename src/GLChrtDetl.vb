@@ -300,7 +300,7 @@ Public Class GLChrtDetl
 
         If Val(Me.acctcode.Text) <= 0 Or Trim(Me.acctcode.Text) = "**NEW**" Then
             mQuery = "Select max(acctcode) as MaxCode From glaccts where "
-            mQuery = mQuery & "brancode=" & Val(Me.brancode.Text) & " and ctrlcode='" & Me.ctrlcode.Text & "' "
+            mQuery = mQuery & "brancode=" & Val(Me.brancode.Text) & " and acctcode like '" & Trim(Me.ctrlcode.Text) & "____' "
             Dim tdata0 As DataTable = getdata(dsnCompType, dsnCompStr, mQuery)
             If tdata0.Rows.Count <= 0 Then
                 Me.acctcode.Text = Trim(Me.ctrlcode.Text) & "0000"
@@ -352,7 +352,7 @@ Public Class GLChrtDetl
             mQuery = mQuery & "ctrldetl=2,"
             mQuery = mQuery & "iscancel=0,cancuser='',cancdttm='',"
             mQuery = mQuery & "updtuser='" & sUserId & "',"
-            mQuery = mQuery & "updtdttm='" & Format(Now, "yyyy/MM/dd hh:mm") & "' "
+            mQuery = mQuery & "updtdttm='" & Format(Now, "yyyy/MM/dd HH:mm") & "' "
             mQuery = mQuery & "Where brancode=" & Val(Me.brancode.Text) & " and acctcode='" & Me.acctcode.Text & "' "
 
             mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
@@ -401,7 +401,7 @@ Public Class GLChrtDetl
     End Sub
 
     Private Sub FindNow()
-        acctcode.Text = ""
+        If AddMode = vbEmpty Then acctcode.Text = ""
         On Error Resume Next
         ctrlcode.Text = Trim(ctrldesc.SelectedValue)
         On Error GoTo 0
@@ -522,7 +522,7 @@ Public Class GLChrtDetl
                 misErrors = vbEmpty
                 mErrMessage = ""
 
-                mQuery = "update glaccts set iscancel=1,cancuser='" & sUserId & "',cancdttm='" & Format(Now, "yyyyMMdd hhmm") & "' where brancode=" & Val(Me.brancode.Text) & " and acctcode='" & Me.acctcode.Text & "' "
+                mQuery = "update glaccts set iscancel=1,cancuser='" & sUserId & "',cancdttm='" & Format(Now, "yyyy/MM/dd HH:mm") & "' where brancode=" & Val(Me.brancode.Text) & " and acctcode='" & Me.acctcode.Text & "' "
 
                 mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
                 If Len(Trim(mErrMessage)) > 0 Then
@@ -532,7 +532,9 @@ Public Class GLChrtDetl
                 End If
                 MsgBox("Code deleted Seccessfully!")
                 Me.acctcode.Text = ""
+                CurRec = vbEmpty
                 FindNow()
+                ActiForm()
             End If
         End If
     End Sub

@@ -102,9 +102,14 @@ Public Class JobTests
                         frm.cmdEdt.PerformClick()
                         frm.acctdesc.Text = "Beta Stores Ltd"
                         frm.Inactive.Checked = True
+                        frm.ctrldesc.SelectedIndex = 0
+                        frm.cmdSav.PerformClick()
+                        frm.cmdNew.PerformClick()
+                        frm.acctdesc.Text = "Kappa"
                         frm.cmdSav.PerformClick()
                     End Sub)
-        Assert.Equal("Beta Stores Ltd|1|tester", Sql("select concat_ws('|', acctdesc, inactive, updtuser) from glaccts where brancode=1 and acctcode='1020002'"))
+        Assert.Equal("Beta Stores Ltd|1|101|tester", Sql("select concat_ws('|', acctdesc, inactive, ctrlcode, updtuser) from glaccts where brancode=1 and acctcode='1020002'"))
+        Assert.Equal("Kappa|Gamma Old", Sql("select group_concat(acctdesc order by acctcode separator '|') from glaccts where brancode=1 and acctcode in ('1020003', '1010001')"))
     End Sub
 
     <Fact>
@@ -144,6 +149,7 @@ Public Class JobTests
                         Dialogs.Enqueue(Reply(DialogResult.Yes))
                         frm.cmdDel.PerformClick()
                         Assert.Equal("1020001,1020002,1020004", Listed(frm))
+                        Assert.False(frm.cmdEdt.Enabled Or frm.cmdDel.Enabled)
                     End Sub)
         Assert.Equal({inUse, inUse, inUse, sure, sure, "Code deleted Seccessfully!"}, Messages)
         Assert.Equal("1|tester", Sql("select concat_ws('|', iscancel, cancuser) from glaccts where brancode=1 and acctcode='1020005'"))
