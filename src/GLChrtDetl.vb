@@ -539,7 +539,7 @@ Public Class GLChrtDetl
         End If
     End Sub
 
-    Private Sub CompanyProfileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyProfileToolStripMenuItem.Click
+    Private Sub ExportToExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToExcelToolStripMenuItem.Click
         If GridFind.Rows.Count <= 0 Then
             MsgBox("No Data Exist to Export!")
             Exit Sub

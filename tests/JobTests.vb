@@ -184,14 +184,14 @@ Public Class JobTests
         Dim fileName As String = Path.Combine(Path.GetTempPath(), "glchrtdetl-export.csv")
         File.Delete(fileName)
         Run(Tags(), Sub(frm)
-                        frm.CompanyProfileToolStripMenuItem.PerformClick()
+                        frm.ExportToExcelToolStripMenuItem.PerformClick()
                         frm.ctrldesc.SelectedIndex = 1
                         frm.FindStr.Text = "a"
                         Dialogs.Enqueue(SaveAs(""))
-                        frm.CompanyProfileToolStripMenuItem.PerformClick()
+                        frm.ExportToExcelToolStripMenuItem.PerformClick()
                         Assert.False(File.Exists(fileName))
                         Dialogs.Enqueue(SaveAs(fileName))
-                        frm.CompanyProfileToolStripMenuItem.PerformClick()
+                        frm.ExportToExcelToolStripMenuItem.PerformClick()
                     End Sub)
         Assert.Equal({"""AcctCode"",""AcctDesc"",""CtrlCode"",""CtrlDesc""",
                       """1020001"",""Alpha Traders"",""102"",""Credit Customers""",
