@@ -46,14 +46,14 @@ Public Class GLChrtDetl
 
     Private Sub GLChrtDetl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sVersion As String = ""
-        Dim foundationVersion As Object
+        Dim versionInfo As FileVersionInfo
         Dim fileName As String = Me.GetType.Assembly.GetName().Name
         Dim brancode As Integer
         Dim branchname As String
         fileName = fileName & ".dll"
         If File.Exists(sComponentPath & "\" & fileName) Then
-            foundationVersion = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & fileName)
-            sVersion = foundationVersion.FileVersion.ToString
+            versionInfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & fileName)
+            sVersion = versionInfo.FileVersion.ToString
         End If
         Me.Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ") Ver. " & sVersion
         Me.Tag = sFormpara
