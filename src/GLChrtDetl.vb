@@ -25,7 +25,7 @@ Public Class GLChrtDetl
 
         Select Case nCode
             Case Keys.Enter
-                Dim nCtrl As String = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Dim nCtrl As String = Me.ActiveControl.GetType.Name.ToUpper
                 Select Case nCtrl
                     Case "TextBox".ToUpper
                         System.Windows.Forms.SendKeys.Send("{tab}")
@@ -420,7 +420,6 @@ Public Class GLChrtDetl
         End If
 
         mFindQuery = mFindQuery & "order by a.acctcode "
-        dtFindHelpData = New DataTable("FindHelpData")
         dtFindHelpData = getdata(dsnCompType, dsnCompStr, mFindQuery)
         GridFind.DataSource = dtFindHelpData.DefaultView
 
@@ -492,7 +491,6 @@ Public Class GLChrtDetl
         Dim dscr As Object
 
         If AddMode = vbEmpty Then
-            iCount = 0
             iCount = 0
 
             mQuery = "acctcode='" & Trim(Me.acctcode.Text) & "' "
@@ -578,7 +576,6 @@ Public Class GLChrtDetl
         Dim brancode As Integer
         Dim branchname As String
         If AddMode > 0 Then Exit Sub
-        bcode = ""
         bcode = HelpShow("brancode", Me.Name, Me.brancode.Text, "brancode", Val(Me.brancode.Text), "")
         If Len(Trim(bcode)) <= 0 Then Exit Sub
         Me.brancode.Text = bcode
